@@ -1,0 +1,56 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtTitleId As TextBox
+    Friend WithEvents Label1 As Label
+    Friend WithEvents Label2 As Label
+    Friend WithEvents txtBuildId As TextBox
+    Friend WithEvents Label3 As Label
+    Friend WithEvents btnSearch As Button
+    Friend WithEvents ImageList1 As ImageList
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents btnSelectNone As Button
+    Friend WithEvents btnSelectAll As Button
+    Friend WithEvents btnImportSelected As Button
+    Friend WithEvents lblDownloadStatus As Label
+    Friend WithEvents btnClose As Button
+    Friend WithEvents picTitleImage As PictureBox
+    Friend WithEvents FolderBrowserDialog1 As FolderBrowserDialog
+    Friend WithEvents btnClearAllTitleCheats As Button
+    Friend WithEvents btnInstallTogether As Button
+    Friend WithEvents btnInstallSeparately As Button
+    Friend WithEvents GroupBox1 As GroupBox
+    Friend WithEvents chkInstallYuzu As CheckBox
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents DataGridView1 As DataGridView
+    Friend WithEvents btnSelectNoneList As Button
+    Friend WithEvents btnSelectAllList As Button
+    Friend WithEvents Label4 As Label
+    Friend WithEvents txtTitle As TextBox
+    Friend WithEvents chkInstallRyujinx As CheckBox
+    Friend WithEvents lblSelectBuild As Label
+    Friend WithEvents lvBuildIdFound As ListView
+    Friend WithEvents Label9 As Label
+    Friend WithEvents lbTitleResults As ListBox
+    Friend WithEvents MenuStrip1 As MenuStrip
+    Friend WithEvents SettingsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DataGridView2 As DataGridView
+    Friend WithEvents txtSearchDB As TextBox
+    Friend WithEvents lblSearch As Label
+    Friend WithEvents cbProviders As myComboBox
+    Friend WithEvents cmsSelectAll As ContextMenuStrip
+    Friend WithEvents mnuNewCheats As ToolStripMenuItem
+    Friend WithEvents mnuAllYuzu As ToolStripMenuItem
+    Friend WithEvents mnuAllRyujinx As ToolStripMenuItem
+    Friend WithEvents MyTabControl1 As myTabControl
+    Friend WithEvents TabPage3 As TabPage
+    Friend WithEvents TabPage4 As TabPage
+    Friend WithEvents TabPage5 As TabPage
+    Friend WithEvents lblPreviewCover As Label
+    Friend WithEvents btnLoadExistingCheats As Button
+    Friend WithEvents AboutToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents mnuSelectAll As ToolStripMenuItem
+    Friend WithEvents btnRemoveSelected As Button
+    Friend WithEvents tvMyCheats As TreeView
+    Friend WithEvents btnReloadMyCheats As Button
+End Class
