@@ -360,6 +360,7 @@ Partial Public Class Form1
             lblDownloadStatus.Text = "Download failed."
             Exit Sub
         End If
+        Directory.CreateDirectory(archiveFolder())
         Using archive As IArchive = ArchiveFactory.Open(archiveFolder() & ".archive")
             archive.WriteToDirectory(archiveFolder(), New ExtractionOptions With {.ExtractFullPath = True, .Overwrite = True})
         End Using
