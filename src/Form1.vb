@@ -221,7 +221,7 @@ Partial Public Class Form1
             If coversCache And File.Exists(cover) Then
                 data = File.ReadAllBytes(cover)
             Else
-                data = CheatDownloader.DownloadData("https://tinfoil.media/ti/" & txtTitleId.Text & "/256/256/")
+                data = New WebClient().DownloadData("https://tinfoil.media/ti/" & txtTitleId.Text & "/256/256/")
                 If coversCache Then
                     Directory.CreateDirectory(Application.StartupPath & "\cache")
                     File.WriteAllBytes(cover, data)

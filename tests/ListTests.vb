@@ -55,10 +55,8 @@ Public Class ListTests
         Assert.Equal("A", Ticked(main))
         main.mnuSelectAll.PerformClick()
         Assert.Equal("A,B", Ticked(main))
-        Dim saved As New IniFile
-        saved.Load(Path.Combine(Folder, "Settings.ini"), False)
-        Assert.Equal("False", saved.GetKeyValue("WhereToInstall", "Yuzu"))
-        Assert.Equal("True", saved.GetKeyValue("WhereToInstall", "Ryujinx"))
+        Assert.Equal("False", Saved("WhereToInstall", "Yuzu"))
+        Assert.Equal("True", Saved("WhereToInstall", "Ryujinx"))
     End Sub
 
     <Fact>

@@ -48,10 +48,8 @@ Public Class MainWindowTests
         main.SettingsToolStripMenuItem.PerformClick()
         Assert.Equal("/mods/yuzu", shown)
         Assert.True(main.coversCache)
-        Dim saved As New IniFile
-        saved.Load(Path.Combine(Folder, "Settings.ini"), False)
-        Assert.Equal("True", saved.GetKeyValue("General", "coversCache"))
-        Assert.Equal("/mods/yuzu", saved.GetKeyValue("EmulatorModPaths", "YuzuModsPath"))
+        Assert.Equal("True", Saved("General", "coversCache"))
+        Assert.Equal("/mods/yuzu", Saved("EmulatorModPaths", "YuzuModsPath"))
     End Sub
 
     <Fact>

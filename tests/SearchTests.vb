@@ -24,9 +24,7 @@ Public Class SearchTests
         Assert.Equal("2 of 2", main.lblDownloadStatus.Text)
         Assert.Equal({"Infinite Coins", "Max Speed"}, main.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(row) CStr(row.Cells("Name").Value)))
         Assert.Equal("04000000 00A1B3D4 42C80000" & vbCrLf & "04000000 00A1B3D8 42C80000", main.DataGridView1.Rows(1).Cells("Code").Value)
-        Dim ini As New IniFile
-        ini.Load(Path.Combine(Folder, "Settings.ini"), False)
-        Assert.Equal("3F8A2B1C4D5E6F70", ini.GetKeyValue("General", "lastUsedBuildId"))
+        Assert.Equal("3F8A2B1C4D5E6F70", Saved("General", "lastUsedBuildId"))
     End Sub
 
     <Fact>

@@ -22,6 +22,15 @@ Module Support
         Return main
     End Function
 
+    ''' <summary>
+    ''' A value of the Settings.ini that the program wrote.
+    ''' </summary>
+    Function Saved(section As String, key As String) As String
+        Dim settings As New IniFile
+        settings.Load(Path.Combine(Folder, "Settings.ini"), False)
+        Return settings.GetKeyValue(section, key)
+    End Function
+
     Sub WaitFor(condition As Func(Of Boolean))
         Dim deadline As Date = Now.AddSeconds(30)
         Do Until condition() OrElse Now > deadline
