@@ -434,14 +434,20 @@ Partial Public Class Form1
     ''' </summary>
     Private Function installedCheats(modsPath As String) As List(Of KeyValuePair(Of String, String))
         Dim cheats As New List(Of KeyValuePair(Of String, String))
-        If Directory.Exists(modsPath & "\" & txtTitleId.Text) Then
-            For Each modFolder In Directory.GetDirectories(modsPath & "\" & txtTitleId.Text)
-                If File.Exists(modFolder & "\cheats\" & txtBuildId.Text & ".txt") Then
-                    cheats.AddRange(readCheats(File.ReadAllText(modFolder & "\cheats\" & txtBuildId.Text & ".txt")))
-                End If
-            Next
-        End If
+        For Each modFolder In titleModFolders(modsPath)
+            If File.Exists(modFolder & "\cheats\" & txtBuildId.Text & ".txt") Then
+                cheats.AddRange(readCheats(File.ReadAllText(modFolder & "\cheats\" & txtBuildId.Text & ".txt")))
+            End If
+        Next
         Return cheats
+    End Function
+
+    ''' <summary>
+    ''' The mod folders of the title in txtTitleId under one emulator's mods path; none when it has no folder there.
+    ''' </summary>
+    Private Function titleModFolders(modsPath As String) As String()
+        If Not Directory.Exists(modsPath & "\" & txtTitleId.Text) Then Return {}
+        Return Directory.GetDirectories(modsPath & "\" & txtTitleId.Text)
     End Function
 
     ''' <summary>
@@ -484,11 +490,9 @@ Partial Public Class Form1
     Private Sub btnClearAllTitleCheats_Click(sender As Object, e As EventArgs) Handles btnClearAllTitleCheats.Click
         If MessageBox.Show("Delete all cheats of " & txtTitleId.Text & " in the ticked emulators?", "Clear all title cheats", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
             For Each modsPath In targetPaths()
-                If Directory.Exists(modsPath & "\" & txtTitleId.Text) Then
-                    For Each modFolder In Directory.GetDirectories(modsPath & "\" & txtTitleId.Text)
-                        If Directory.Exists(modFolder & "\cheats") Then Directory.Delete(modFolder & "\cheats", True)
-                    Next
-                End If
+                For Each modFolder In titleModFolders(modsPath)
+                    If Directory.Exists(modFolder & "\cheats") Then Directory.Delete(modFolder & "\cheats", True)
+                Next
             Next
             DataGridView1.Rows.Clear()
         End If
