@@ -97,7 +97,8 @@ Partial Public Class Form1
         If File.Exists(appData + "\yuzu\config\qt-config.ini") = True And Directory.Exists(YuzuModsPath) = False Then
             SR = My.Computer.FileSystem.OpenTextFileReader(appData + "\yuzu\config\qt-config.ini")
             Dim content = SR.ReadToEnd
-            Dim match As Match = Regex.Match(content, "load_directory\=([^S\r\n]+)", RegexOptions.None)
+            SR.Close()
+            Dim match As Match = Regex.Match(content, "load_directory\=([^\r\n]+)", RegexOptions.None)
             Dim foundPath As String = ""
             If match.Success Then
                 foundPath = match.Groups(1).Value

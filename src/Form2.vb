@@ -103,7 +103,7 @@ Public Class Form2
             .LineAlignment = StringAlignment.Center
         }
 
-        e.Graphics.DrawString(BUTTON_TEXT, buttonTemp.Font, textBrushTemp, e.ClipRectangle, stringFormatCentre)
+        e.Graphics.DrawString(BUTTON_TEXT, buttonTemp.Font, textBrushTemp, buttonTemp.ClientRectangle, stringFormatCentre)
 
         textBrushTemp.Dispose()
         stringFormatCentre.Dispose()
@@ -111,11 +111,16 @@ Public Class Form2
     Public Sub wc_DownloadProgressChanged(ByVal sender As Object, ByVal e As System.Net.DownloadProgressChangedEventArgs) Handles wc.DownloadProgressChanged
         btnUpdateDB.Text = "Loading... " & e.ProgressPercentage.ToString & "%"
     End Sub
-    Public Sub wc_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.EventArgs) Handles wc.DownloadFileCompleted
-        btnUpdateDB.Text = "Done."
-        ' Shows "Done." before the titles table is reloaded.
-        Application.DoEvents()
-        Form1.loadTitlesDB()
+    Public Sub wc_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles wc.DownloadFileCompleted
+        If e.Error IsNot Nothing Then
+            ' A failed download is told, and the titles already loaded stay.
+            MessageBox.Show(e.Error.Message, "Update Titles DB")
+        Else
+            btnUpdateDB.Text = "Done."
+            ' Shows "Done." before the titles table is reloaded.
+            Application.DoEvents()
+            Form1.loadTitlesDB()
+        End If
         ' Blocks the UI briefly so "Done." stays visible before the caption is restored.
         Thread.Sleep(300)
         updatedbStatus()

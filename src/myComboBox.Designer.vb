@@ -4,6 +4,10 @@ Partial Class myComboBox
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing Then
             If components IsNot Nothing Then components.Dispose()
+            BorderRec.Dispose()
+            BorderBrush.Dispose()
+            ArrowBrush.Dispose()
+            DropButtonBrush.Dispose()
         End If
         MyBase.Dispose(disposing)
     End Sub

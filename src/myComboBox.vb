@@ -45,6 +45,7 @@ Public Class myComboBox : Inherits ComboBox
 
                 G.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
 
+                ArrowBrush.Dispose()
                 If DroppedDown Then
                     ArrowBrush = New SolidBrush(SystemColors.HighlightText)
                 Else
@@ -52,6 +53,8 @@ Public Class myComboBox : Inherits ComboBox
                 End If
 
                 G.FillPath(ArrowBrush, TrianglePath)
+                TrianglePath.Dispose()
+                G.Dispose()
         End Select
     End Sub
 

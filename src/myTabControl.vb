@@ -13,6 +13,14 @@ Public Class myTabControl : Inherits TabControl
         SetStyle(ControlStyles.UserPaint Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer, True)
     End Sub
 
+    Protected Overrides Sub Dispose(disposing As Boolean)
+        If disposing Then
+            BackBrush.Dispose()
+            SelectedBrush.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
     Protected Overrides Sub OnSelectedIndexChanged(e As EventArgs)
         MyBase.OnSelectedIndexChanged(e)
         RaiseEvent SelectedTabPageChange(Me, New TabPageChangeEventArgs)

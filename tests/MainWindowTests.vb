@@ -23,12 +23,12 @@ Public Class MainWindowTests
     Sub StartWithoutSavedPathsReadsTheEmulatorsFolders()
         Dim config As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString)).FullName
         Directory.CreateDirectory(Path.Combine(config, "yuzu/config"))
-        File.WriteAllText(Path.Combine(config, "yuzu/config/qt-config.ini"), "[Data%20Storage]" & vbCrLf & "load_directory=/home/user/yuzu/load" & vbCrLf)
+        File.WriteAllText(Path.Combine(config, "yuzu/config/qt-config.ini"), "[Data%20Storage]" & vbCrLf & "load_directory=/home/user/Switch/yuzu/load" & vbCrLf)
         Directory.CreateDirectory(Path.Combine(config, "Ryujinx"))
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", config)
         Try
             Dim main = StartForm1()
-            Assert.Equal("/home/user/yuzu/load", main.YuzuModsPath)
+            Assert.Equal("/home/user/Switch/yuzu/load", main.YuzuModsPath)
             Assert.True(Directory.Exists(Path.Combine(config, "Ryujinx/mods/contents")))
         Finally
             Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Nothing)

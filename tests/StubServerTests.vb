@@ -9,15 +9,27 @@ Public Class StubServerTests
         File.Delete(Path.Combine(Folder, "titlesdb.json"))
         main.titlesDBTable.Clear()
         Dim loaded As String = Nothing
+        Dim failure As String = Nothing
         WhenDialogShows(Sub(dialog)
                             Dim settings = DirectCast(dialog, Form2)
                             settings.btnUpdateDB.PerformClick()
                             WaitFor(Function() settings.btnUpdateDB.Text = "Update Titles DB")
                             loaded = settings.lblTitlesLoaded.Text
+                            ' A file that can't be written fails the download: that is told, and the titles stay.
+                            File.Delete(Path.Combine(Folder, "titlesdb.json"))
+                            Directory.CreateDirectory(Path.Combine(Folder, "titlesdb.json"))
+                            WhenDialogShows(Sub(box)
+                                                failure = MessageText(box)
+                                                box.Close()
+                                            End Sub)
+                            settings.btnUpdateDB.PerformClick()
+                            WaitFor(Function() settings.btnUpdateDB.Text = "Update Titles DB")
+                            Directory.Delete(Path.Combine(Folder, "titlesdb.json"))
                             settings.btnClose.PerformClick()
                         End Sub)
         main.SettingsToolStripMenuItem.PerformClick()
         Assert.Equal("3 Titles loaded.", loaded)
+        Assert.NotNull(failure)
         Assert.Equal(3, main.DataGridView2.Rows.Count)
     End Sub
 

@@ -41,12 +41,13 @@ Module Support
     End Sub
 
     ''' <summary>
-    ''' Runs answer on the next modal dialog (a message box or Form2) once it is shown.
+    ''' Runs answer on the next modal dialog (a message box or Form2) that is not open yet, once it is shown.
     ''' </summary>
     Sub WhenDialogShows(answer As Action(Of Form))
+        Dim open As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
-                                   Dim dialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal)
+                                   Dim dialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal AndAlso Not open.Contains(f))
                                    If dialog IsNot Nothing Then
                                        timer.Stop()
                                        answer(dialog)
