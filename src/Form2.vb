@@ -120,9 +120,9 @@ Public Class Form2
             ' Shows "Done." before the titles table is reloaded.
             Application.DoEvents()
             Form1.loadTitlesDB()
+            ' Blocks the UI briefly so "Done." stays visible before the caption is restored.
+            Thread.Sleep(300)
         End If
-        ' Blocks the UI briefly so "Done." stays visible before the caption is restored.
-        Thread.Sleep(300)
         updatedbStatus()
         btnUpdateDB.Enabled = True
         btnUpdateDB.Text = "Update Titles DB"
