@@ -21,7 +21,7 @@ Public Class myComboBox : Inherits ComboBox
 
                 ' The button sits 15 pixels from the right edge, 12 wide, inset 3 at top and
                 ' bottom; with Width 120 it spans x 105 to 117.
-                Dim RectBtn As New Rectangle(Width - WM_PAINT, 3, 12, Height - 6)
+                Dim RectBtn As New Rectangle(Width - 15, 3, 12, Height - 6)
 
                 G.FillRectangle(DropButtonBrush, RectBtn)
 
@@ -59,8 +59,7 @@ Public Class myComboBox : Inherits ComboBox
     End Sub
 
     Private Sub myComboBox_KeyUp(sender As Object, e As KeyEventArgs) Handles Me.KeyUp
-        Dim cbo = DirectCast(sender, ComboBox)
-        AutoComplete_KeyUp(cbo, e)
+        AutoComplete_KeyUp(Me, e)
     End Sub
 
     Public Sub New()
