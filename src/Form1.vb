@@ -39,7 +39,7 @@ Partial Public Class Form1
     Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
     Friend WithEvents mnuCEExplore As ToolStripMenuItem
     Friend WithEvents YuzuFolderToolStripMenuItem As ToolStripMenuItem
-    Friend WithEvents RiyToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents RyujinxFolderToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents bwExtract As System.ComponentModel.BackgroundWorker
 
     Private Declare Ansi Function HideCaret Lib "user32.dll" (ByVal hwnd As Integer) As Integer
@@ -132,8 +132,8 @@ Partial Public Class Form1
         providers.Add("Github bjones Cheats", "A database of cheats for the Nintendo Switch")
         providers.Add("GBATemp.net mlee Post", "A database of cheats for the Nintendo Switch based on user requests")
 
-        For Each substance In providers
-            cbProviders.Items.Add(substance.Key)
+        For Each provider In providers
+            cbProviders.Items.Add(provider.Key)
         Next
 
         ' This needs at least one provider in the list, or setting index 0 throws.
@@ -156,11 +156,11 @@ Partial Public Class Form1
 
         ' The checkbox column is added first so it sits at index 0. Code elsewhere can then refer
         ' to it as "chk" or column 0.
-        Dim cbo As New DataGridViewCheckBoxColumn
-        DataGridView1.Columns.Add(cbo)
-        cbo.HeaderText = ""
-        cbo.Name = "chk"
-        cbo.Width = 40
+        Dim chkColumn As New DataGridViewCheckBoxColumn
+        DataGridView1.Columns.Add(chkColumn)
+        chkColumn.HeaderText = ""
+        chkColumn.Name = "chk"
+        chkColumn.Width = 40
         ' This width replaces the 40 set on the column just above.
         DataGridView1.Columns(0).Width = 30
         ' With one column already present, this adds two text columns at indexes 1 and 2, named
