@@ -38,16 +38,15 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Public Overloads Function addField(NameOfButton As String, TextOfButton As String, Width As Integer, Height As Integer, LocationX As Integer, LocationY As Integer, ro As Integer, i As Integer, Optional url As String = "", Optional checked As Boolean = False) ' cheat content field
+    Public Overloads Function addField(NameOfField As String, TextOfField As String, Width As Integer, Height As Integer, LocationX As Integer, LocationY As Integer, ro As Integer, i As Integer, Optional url As String = "", Optional checked As Boolean = False) ' cheat content field
         For Each _panel As Control In Panel1.Controls
             If TypeOf _panel Is Panel Then
                 Dim newPanel = CType(_panel, Panel)
-                Dim ctrlString As String = _panel.Name.ToString
                 ' Controls are added only inside the direct child panel named "plcheat" plus i;
                 ' with no match nothing is added.
                 If _panel.Name.Equals("plcheat" + i.ToString) Then
                     Dim chkb As New CheckBox
-                    chkb.Name = "chk" + NameOfButton
+                    chkb.Name = "chk" + NameOfField
                     chkb.Text = "Select to Import"
                     chkb.AutoSize = True
                     chkb.Tag = url
@@ -57,19 +56,19 @@ Partial Public Class Form1
                     ' Set after the handler is attached and the tag assigned, so a box created
                     ' ticked runs CHKB_CheckedChanged and adds its URL to selectedCheats.
                     chkb.Checked = checked
-                    Dim button As New TextBox
-                    button.Name = NameOfButton
-                    button.Size = New Size(Width, Height)
-                    button.Location = New Point(LocationX, LocationY + 15)
-                    button.Text = TextOfButton
-                    button.Multiline = True
-                    button.ScrollBars = ScrollBars.Both
-                    button.BorderStyle = BorderStyle.None
+                    Dim field As New TextBox
+                    field.Name = NameOfField
+                    field.Size = New Size(Width, Height)
+                    field.Location = New Point(LocationX, LocationY + 15)
+                    field.Text = TextOfField
+                    field.Multiline = True
+                    field.ScrollBars = ScrollBars.Both
+                    field.BorderStyle = BorderStyle.None
                     ' Only ro = 0 makes the text read-only.
                     If (ro = 0) Then
-                        button.ReadOnly = True
+                        field.ReadOnly = True
                     End If
-                    newPanel.Controls.Add(button)
+                    newPanel.Controls.Add(field)
                 End If
             End If
         Next
