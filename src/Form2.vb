@@ -96,14 +96,13 @@ Public Class Form2
         'subclass paint event to draw text
         Dim buttonTemp As Button = CType(sender, Button)
         Dim textBrushTemp As New SolidBrush(Color.White)
-        Dim BUTTON_TEXT As String = buttonTemp.Text
 
         Dim stringFormatCentre = New StringFormat With {
             .Alignment = StringAlignment.Center,
             .LineAlignment = StringAlignment.Center
         }
 
-        e.Graphics.DrawString(BUTTON_TEXT, buttonTemp.Font, textBrushTemp, buttonTemp.ClientRectangle, stringFormatCentre)
+        e.Graphics.DrawString(buttonTemp.Text, buttonTemp.Font, textBrushTemp, buttonTemp.ClientRectangle, stringFormatCentre)
 
         textBrushTemp.Dispose()
         stringFormatCentre.Dispose()
